@@ -740,4 +740,38 @@ Partial Public Class Form55
 
 
     End Sub
+
+    ''' <summary>
+    ''' Width in pixels that Gyou2 gives a fraction part or a radicand: the sum of the advance that
+    ''' Gyou2 makes for each character inside a fraction. An "&" opens a root, taking the sign's
+    ''' 17 px, and the next "&" closes it without advancing.
+    ''' </summary>
+    Public Function mojinagasa(ByVal st As String) As Integer
+        Dim nagasa As Integer
+        Dim hiraku As Boolean = False
+        For Each moji As Char In st
+            Select Case moji
+                Case "√"c, "ß"c, "á"c
+                    nagasa = nagasa + 17
+                Case "&"c
+                    If hiraku = False Then nagasa = nagasa + 17
+                    hiraku = Not hiraku
+                Case "^"c, "~"c
+                    nagasa = nagasa + 10
+                Case "Æ"c, "Ŵ"c
+                    nagasa = nagasa + 14
+                Case "m"c, "w"c
+                    nagasa = nagasa + 22
+                Case "a"c To "z"c
+                    nagasa = nagasa + 15
+                Case Else
+                    If LenB(moji) = 2 Then
+                        nagasa = nagasa + 28
+                    Else
+                        nagasa = nagasa + 14
+                    End If
+            End Select
+        Next
+        Return nagasa
+    End Function
 End Class

@@ -1947,6 +1947,7 @@ Partial Public Class Form55
         End If
 
         PictureBox1.Image = img
+        memoryImage = img.Clone()
     End Sub
 
 End Class
