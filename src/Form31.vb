@@ -5,17 +5,14 @@
 Public Class Form31
     Friend hayasa(3) As Integer
 
-    Protected Overrides ReadOnly Property Kazu As Integer
-        Get
-            Return 4
-        End Get
-    End Property
+    Protected Overrides Function Kazu() As Integer
+        Return 4
+    End Function
 
     Protected Overrides Sub Mondai(ByVal i As Integer)
-        Dim p As Point = Iti(i)
         Dim fun As Integer = rnd.Next(12, 31)
         hayasa(i) = rnd.Next(5, 11) * 10
-        Gurafukaku(g, p.X + 70, p.Y + 200, 540, 10, 1000, 100, 0, hayasa(i))
+        Gurafuzu(i, 10, 1000, 0, hayasa(i))
         monst(i) = "グラフは，Aさんが一定の速さで歩いたときの，出発してからの時間と道のりを表しています。Aさんの速さは分速何mですか。また，出発してから" & fun & "分後には何m進んでいますか。"
         kota(i) = "分速" & hayasa(i) & "m，" & (hayasa(i) * fun) & "m"
     End Sub

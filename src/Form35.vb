@@ -6,14 +6,11 @@
 Public Class Form35
     Friend hayasaA(3), hayasaB(3), okure(3) As Integer
 
-    Protected Overrides ReadOnly Property Kazu As Integer
-        Get
-            Return 4
-        End Get
-    End Property
+    Protected Overrides Function Kazu() As Integer
+        Return 4
+    End Function
 
     Protected Overrides Sub Mondai(ByVal i As Integer)
-        Dim p As Point = Iti(i)
         Dim a, b, c, jikan As Integer
         Do
             a = rnd.Next(4, 9) * 10
@@ -22,7 +19,7 @@ Public Class Form35
             jikan = c * b \ (c - a)
         Loop Until (c * b) Mod (c - a) = 0 And jikan < 15
         hayasaA(i) = a : hayasaB(i) = c : okure(i) = b
-        Gurafukaku(g, p.X + 70, p.Y + 200, 540, 15, 1200, 100, 0, a, b, c)
+        Gurafuzu(i, 15, 1200, 0, a, b, c)
         monst(i) = "Aさんは分速" & a & "mで家を出発し，その" & b & "分後にBさんが同じ道を分速" & c & "mで追いかけました。グラフは2人の，Aさんが出発してからの時間と道のりを表しています。BさんがAさんに追いつくのは，Aさんの出発から何分後で，家から何mの地点ですか。"
         kota(i) = jikan & "分後，" & (a * jikan) & "mの地点"
     End Sub

@@ -14,11 +14,9 @@ Partial Public MustInherit Class Mondaisyuu
     Dim kfnt As New Font("ＭＳ 明朝", 12, FontStyle.Bold)
 
     ''' <summary>問題の数。左の列に前半，右の列に後半を描く。</summary>
-    Protected Overridable ReadOnly Property Kazu As Integer
-        Get
-            Return 10
-        End Get
-    End Property
+    Protected Overridable Function Kazu() As Integer
+        Return 10
+    End Function
 
     Protected MustOverride Sub Mondai(ByVal i As Integer)
 
@@ -52,6 +50,12 @@ Partial Public MustInherit Class Mondaisyuu
         Dim retu As Integer = Kazu \ 2
         Return New Point((i \ retu) * 655, (i Mod retu) * 1800 \ retu + 10)
     End Function
+
+    ''' <summary>問題 i のグラフを，問題文の下に 540 px 四方で描く。</summary>
+    Protected Sub Gurafuzu(ByVal i As Integer, ByVal jikan As Integer, ByVal kyori As Integer, ByVal ParamArray sen() As Integer)
+        Dim p As Point = Iti(i)
+        Gurafukaku(g, p.X + 70, p.Y + 200, 540, jikan, kyori, 100, sen)
+    End Sub
 
     ''' <summary>
     ''' 時速・分速の問題に使う数。偶数番は km と時間，奇数番は m と分。{0}速さ {1}時間 {2}距離

@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 Public Class Form55Tests
     Inherits Sousa
 
@@ -75,16 +73,7 @@ Public Class Form55Tests
     <Fact>
     Public Sub J22_PrintPageStretchesTheSheetToTheMargins()
         Osu(sheet, "Button2")
-        Dim page As New Bitmap(850, 1100)
-        Dim margins As New Rectangle(150, 150, 550, 800)
-        Yobu(sheet, "Pd_PrintPage", sheet, New PrintPageEventArgs(Graphics.FromImage(page), margins, New Rectangle(0, 0, 850, 1100), New PageSettings()))
-        Assert.Equal(0, Kuro(page, New Rectangle(0, 0, 850, 149)))
-        Assert.Equal(0, Kuro(page, New Rectangle(0, 951, 850, 149)))
-        ' The sheet's corners land on the margins' corners: problem 1 at the top left, problem 5
-        ' from the middle, the answer row (1850 to 1900 of 1950) at the bottom.
-        Assert.True(Kuro(page, New Rectangle(150, 150, 40, 30)) > 0)
-        Assert.True(Kuro(page, New Rectangle(425, 150, 40, 30)) > 0)
-        Assert.True(Kuro(page, New Rectangle(150, 908, 550, 22)) > 0)
+        Insatukensa(sheet)
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 Public Class SheetTests
     Inherits Sousa
 
@@ -102,13 +100,6 @@ Public Class SheetTests
     Public Sub J27_PrintPageStretchesTheSheetToTheMargins()
         Dim f = Hiraku(Of 速さ.Form16)("Button11")
         Osu(f, "Button2")
-        Dim page As New Bitmap(850, 1100)
-        Dim margins As New Rectangle(150, 150, 550, 800)
-        Yobu(f, "Pd_PrintPage", f, New PrintPageEventArgs(Graphics.FromImage(page), margins, New Rectangle(0, 0, 850, 1100), New PageSettings()))
-        Assert.Equal(0, Kuro(page, New Rectangle(0, 0, 850, 149)))
-        Assert.Equal(0, Kuro(page, New Rectangle(0, 951, 850, 149)))
-        Assert.True(Kuro(page, New Rectangle(150, 150, 40, 30)) > 0)
-        Assert.True(Kuro(page, New Rectangle(425, 150, 40, 30)) > 0)
-        Assert.True(Kuro(page, New Rectangle(150, 900, 550, 20)) > 0)
+        Insatukensa(f)
     End Sub
 End Class

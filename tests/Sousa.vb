@@ -65,6 +65,21 @@ Public MustInherit Class Sousa
         Return n
     End Function
 
+    ''' <summary>
+    ''' Prints a sheet's page into margins of 150 on a page of 850 by 1100, and checks that the
+    ''' sheet's corners land on the margins' corners: problem 1 at the top left, the right-hand
+    ''' column from the middle, the answer row (1850 to 1900 of 1950) at the bottom.
+    ''' </summary>
+    Protected Shared Sub Insatukensa(ByVal f As Form)
+        Dim page As New Bitmap(850, 1100)
+        Yobu(f, "Pd_PrintPage", f, New Printing.PrintPageEventArgs(Graphics.FromImage(page), New Rectangle(150, 150, 550, 800), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings()))
+        Assert.Equal(0, Kuro(page, New Rectangle(0, 0, 850, 149)))
+        Assert.Equal(0, Kuro(page, New Rectangle(0, 951, 850, 149)))
+        Assert.True(Kuro(page, New Rectangle(150, 150, 40, 30)) > 0)
+        Assert.True(Kuro(page, New Rectangle(425, 150, 40, 30)) > 0)
+        Assert.True(Kuro(page, New Rectangle(150, 900, 550, 30)) > 0)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
