@@ -126,11 +126,12 @@ Public Class Form55Tests
     End Sub
 
     ' #2689/100#: the numerator is 4 half-width digits, 56 px; #7/速さ#: the denominator is two
-    ' full-width characters, 56 px. The bar spans the wider part plus 13 px.
+    ' full-width characters, 56 px; #mw/ab#: m and w take 22 px each. The bar spans the wider
+    ' part plus 13 px.
     <Theory>
     <InlineData("#2689/100#", 56)>
     <InlineData("#7/速さ#", 56)>
-    <InlineData("#ab/m#", 30)>
+    <InlineData("#mw/ab#", 44)>
     Public Sub Mojinagasa_GivesTheFractionBarTheWidthOfTheWiderPart(bunsu As String, haba As Integer)
         Dim img As Bitmap = Fld(sheet, "img")
         Graphics.FromImage(img).Clear(Color.White)
