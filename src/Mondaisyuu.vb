@@ -54,7 +54,7 @@ Partial Public MustInherit Class Mondaisyuu
     ''' <summary>問題 i のグラフを，問題文の下に 540 px 四方で描く。</summary>
     Protected Sub Gurafuzu(ByVal i As Integer, ByVal jikan As Integer, ByVal kyori As Integer, ByVal ParamArray sen() As Integer)
         Dim p As Point = Iti(i)
-        Gurafukaku(g, p.X + 70, p.Y + 200, 540, jikan, kyori, 100, sen)
+        Gurafukaku(g, p.X + 70, p.Y + 200, 540, jikan, kyori, sen)
     End Sub
 
     ''' <summary>

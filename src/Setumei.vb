@@ -9,7 +9,7 @@ Partial Public MustInherit Class Setumei
         Dim img As New Bitmap(620, 620)
         Dim g As Graphics = Graphics.FromImage(img)
         g.FillRectangle(Brushes.White, 0, 0, 620, 620)
-        Gurafukaku(g, 60, 40, 500, jikan, kyori, 100, sen)
+        Gurafukaku(g, 60, 40, 500, jikan, kyori, sen)
         PictureBox1.Image = img
     End Sub
 End Class

@@ -31,20 +31,21 @@ Public MustInherit Class Sousa
         End If
     End Sub
 
-    Protected Shared Function Fld(ByVal o As Object, ByVal namae As String) As Object
+    ''' <summary>A field or method of o by name, private ones of its base classes included.</summary>
+    Private Shared Function Mitukeru(ByVal o As Object, ByVal namae As String) As MemberInfo
         Dim t As Type = o.GetType()
-        Do Until t.GetField(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) IsNot Nothing
+        Do Until t.GetMember(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Length > 0
             t = t.BaseType
         Loop
-        Return t.GetField(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
+        Return t.GetMember(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)(0)
+    End Function
+
+    Protected Shared Function Fld(ByVal o As Object, ByVal namae As String) As Object
+        Return DirectCast(Mitukeru(o, namae), FieldInfo).GetValue(o)
     End Function
 
     Protected Shared Function Yobu(ByVal o As Object, ByVal namae As String, ByVal ParamArray args() As Object) As Object
-        Dim t As Type = o.GetType()
-        Do Until t.GetMethod(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) IsNot Nothing
-            t = t.BaseType
-        Loop
-        Return t.GetMethod(namae, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+        Return DirectCast(Mitukeru(o, namae), MethodInfo).Invoke(o, args)
     End Function
 
     ''' <summary>The numbers in a text, in order; #p/q# counts as the fraction p/q.</summary>
