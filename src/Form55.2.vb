@@ -53,6 +53,7 @@ Partial Public Class Form55
                 pdoc.Print()
             End If
         End If
+        pdp.Dispose() : pd.Dispose() : pdoc.Dispose()
     End Sub
 
     Private Sub Pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -73,6 +74,7 @@ Partial Public Class Form55
         g.DrawString("{", fntc, System.Drawing.Brushes.Black, 0, 0)
 
         g3.DrawImage(img, xx - 10, yy - 13, 30, bai)
+        g.Dispose() : img.Dispose()
 
     End Sub
     Public Sub Gkakko(ByVal xx As Integer, ByVal yy As Integer, ByVal bai As Integer)
@@ -85,6 +87,7 @@ Partial Public Class Form55
 
         ' Unlike Kakko, this draws onto g instead of g3.
         g.DrawImage(img, xx - 10, yy - 13, 30, bai)
+        gr.Dispose() : img.Dispose()
 
 
     End Sub

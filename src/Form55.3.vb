@@ -25,7 +25,7 @@ Partial Public Class Form55
 
         ' Nothing compares equal to "" in VB, so a Nothing string also returns here without
         ' drawing.
-        If st = "" Then Exit Sub
+        If st = "" Then pen1.Dispose() : grap.Dispose() : bit.Dispose() : Exit Sub
         flagwait = False : rootwait = False : onaji = False : rootwait2 = False : kuusyakuflag = False : totestart = False
         ' Raised numerators, exponents and the ¶ overline are drawn at yy - 12. Moving the base
         ' down 12 keeps them at or below the caller's yy. Each wrapped line moves down a further
@@ -265,6 +265,7 @@ Partial Public Class Form55
                         g.DrawString("0", nowfnt, nuri, CSng(xx + lasx), CSng(yy))
                         lasx = lasx + 15 : ki = ki + 1
                     ElseIf Secondpart = "1" Then
+                        hako = xx + lasx
                         For j = 0 To Firstpart.Length - 1
                             If Firstpart.Substring(j, 1) = "√" Then
                                 ' Everything after the first √ in this part is taken as the
@@ -404,7 +405,7 @@ Partial Public Class Form55
 
                                     End If
                                 ElseIf Firstpart.Substring(j, 1) = "Ŵ" Then
-                                    g.DrawString("/", nowfnt, nuri, CSng(hako), CSng(yy - 12 + 2))
+                                    g.DrawString("/", nowfnt, nuri, CSng(hako + dotwait), CSng(yy - 12 + 2))
                                     hako = hako + 14
                                 Else
                                     g.DrawString(Firstpart.Substring(j, 1), nowfnt, nuri, CSng(hako + dotwait), CSng(yy - 12))
@@ -488,7 +489,7 @@ Partial Public Class Form55
 
                                 Else
                                     If flagwait = False Then
-                                        g.DrawString(Secondpart.Substring(j, 1), nowfnt, nuri, CSng(hako), CSng(23 + yy - 12))
+                                        g.DrawString(Secondpart.Substring(j, 1).Replace("Ŵ", "/"), nowfnt, nuri, CSng(hako), CSng(23 + yy - 12))
                                         If LenB(Secondpart.Substring(j, 1)) = 2 Then
                                             hako = hako + 28
                                         Else
@@ -497,7 +498,7 @@ Partial Public Class Form55
                                     Else
 
                                         If Secondpart.Substring(j, 1) = "Ŵ" Then
-                                            g.DrawString("/", nowfnt, nuri, CSng(hako), CSng(yy - 12 + 2))
+                                            g.DrawString("/", nowfnt, nuri, CSng(hako), CSng(23 + yy - 8))
                                             hako = hako + 14
                                         Else
                                             g.DrawString(Secondpart.Substring(j, 1), nowfnt, nuri, CSng(hako), CSng(23 + yy - 8))
@@ -735,6 +736,7 @@ Partial Public Class Form55
             End If
 
             st = st.Remove(0, 1) : Next
+        pen1.Dispose() : grap.Dispose() : bit.Dispose()
 
 
 

@@ -348,6 +348,7 @@ Partial Public Class Form55
         End If
 
         PictureBox1.Image = img
+        pan15.Dispose() : pan2.Dispose() : pan3.Dispose() : font1.Dispose()
     End Sub
 
 End Class

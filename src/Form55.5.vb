@@ -621,7 +621,7 @@ Partial Public Class Form55
                     Dim sca, ws1 As Integer
                     sca = v1
                     For ws1 = 1 To sca
-                        If p Mod ws1 = 0 And s1 Mod ws1 = 0 Then
+                        If u1 Mod ws1 = 0 And v1 Mod ws1 = 0 Then
                             ar = ws1
                         End If
                     Next
@@ -663,7 +663,7 @@ Partial Public Class Form55
                     Dim sca, ws1 As Integer
                     sca = v1
                     For ws1 = 1 To sca
-                        If p Mod ws1 = 0 And s1 Mod ws1 = 0 Then
+                        If u1 Mod ws1 = 0 And v1 Mod ws1 = 0 Then
                             ar = ws1
                         End If
                     Next
@@ -1948,6 +1948,7 @@ Partial Public Class Form55
 
         PictureBox1.Image = img
         memoryImage = img.Clone()
+        pen1.Dispose() : penBold.Dispose() : pen2.Dispose() : font3.Dispose()
     End Sub
 
 End Class

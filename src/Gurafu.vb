@@ -26,5 +26,6 @@ Module Gurafu
                         x + haba, CSng(y + haba - sen(k + 1) * (jikan - sen(k)) * haba / kyori))
         Next
         gr.ResetClip()
+        sensen.Dispose()
     End Sub
 End Module

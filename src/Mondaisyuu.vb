@@ -87,6 +87,7 @@ Partial Public MustInherit Class Mondaisyuu
         If pd.ShowDialog() = DialogResult.OK AndAlso pdp.ShowDialog() = DialogResult.OK Then
             pdoc.Print()
         End If
+        pdp.Dispose() : pd.Dispose() : pdoc.Dispose()
     End Sub
 
     Private Sub Pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)

@@ -11,5 +11,6 @@ Partial Public MustInherit Class Setumei
         g.FillRectangle(Brushes.White, 0, 0, 620, 620)
         Gurafukaku(g, 60, 40, 500, jikan, kyori, sen)
         PictureBox1.Image = img
+        g.Dispose()
     End Sub
 End Class

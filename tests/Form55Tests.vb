@@ -139,4 +139,34 @@ Public Class Form55Tests
         Dim bar As Integer = Kuro(img, New Rectangle(90, 125, 200, 1))
         Assert.Equal(haba + 14, bar)
     End Sub
+
+    Private Function Egaku(ByVal st As String) As Bitmap
+        Dim img As Bitmap = Fld(sheet, "img")
+        Graphics.FromImage(img).Clear(Color.White)
+        sheet.Gyou2(300, 100, st, 20, Brushes.Black, "m")
+        Return img.Clone(New Rectangle(0, 90, 500, 80), img.PixelFormat)
+    End Function
+
+    ' A fraction over 1 is drawn in the line as its numerator, where the pen stands.
+    <Fact>
+    Public Sub Gyou2_DrawsAFractionOverOneAtThePen()
+        Dim img As Bitmap = Egaku("#7/1#")
+        Assert.Equal(0, Kuro(img, New Rectangle(0, 0, 290, 80)))
+        Assert.True(Kuro(img, New Rectangle(295, 0, 40, 80)) > 0)
+    End Sub
+
+    ' Ŵ in a denominator is drawn as the "/" that it stands for, in the denominator's place, also
+    ' after Þ has lowered the denominators.
+    <Theory>
+    <InlineData("")>
+    <InlineData("Þ")>
+    Public Sub Gyou2_DrawsŴInADenominatorAsASlash(mae As String)
+        Dim kitai As Bitmap = Egaku(mae & "#1/2/3#")
+        Dim img As Bitmap = Egaku(mae & "#1/2Ŵ3#")
+        For x = 0 To img.Width - 1
+            For y = 0 To img.Height - 1
+                Assert.Equal(kitai.GetPixel(x, y), img.GetPixel(x, y))
+            Next
+        Next
+    End Sub
 End Class
