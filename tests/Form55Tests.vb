@@ -7,10 +7,6 @@ Public Class Form55Tests
         sheet = Hiraku(Of 速さ.Form55)("Button15")
     End Sub
 
-    Private Function Sheetimage() As Image
-        Return DirectCast(sheet.Controls.Find("PictureBox1", True).Single(), PictureBox).Image
-    End Function
-
     ' The numbers of each problem text in order, then the answer, by variant (距離, 時間, 速さ):
     ' L train length [m], L1 and L2 the up and down trains, s and v speeds [km/時], T [分], D [km].
     Private Shared ReadOnly junban(,) As String = {
@@ -39,35 +35,35 @@ Public Class Form55Tests
             Dim hosei() As Double = {0, -a("L"), 0, a("L"), 0, -a("L1") - a("L2"), a("L2")}
             Assert.Equal(hasitta + hosei(k - 1) / 1000, a("D"), 9)
         Next
-        Assert.True(Kuro(Sheetimage(), New Rectangle(50, 199, 550, 3)) > 500)
+        Assert.True(Kuro(Sheetimage(sheet), New Rectangle(50, 199, 550, 3)) > 500)
     End Sub
 
     <Fact>
     Public Sub J19_AnswerRowFollowsTheRadioButtons()
         Osu(sheet, "Button2")
-        Assert.True(Kuro(Sheetimage(), New Rectangle(0, 1840, 1310, 60)) > 100)
+        Assert.True(Kuro(Sheetimage(sheet), New Rectangle(0, 1840, 1310, 60)) > 100)
         Osu(sheet, "RadioButton2")
         Osu(sheet, "Button2")
-        Assert.Equal(0, Kuro(Sheetimage(), New Rectangle(0, 1805, 640, 145)))
+        Assert.Equal(0, Kuro(Sheetimage(sheet), New Rectangle(0, 1805, 640, 145)))
     End Sub
 
     <Fact>
     Public Sub J20_J21_StepsAreDrawnAndButton4OrAClickBringsBackTheProblems()
         Dim steps As New Rectangle(40, 230, 600, 70)
         Osu(sheet, "Button4")
-        Assert.Null(Sheetimage())
+        Assert.Null(Sheetimage(sheet))
         Osu(sheet, "Button2")
-        Dim problems As Integer = Kuro(Sheetimage(), New Rectangle(0, 0, 655, 200))
-        Assert.Equal(0, Kuro(Sheetimage(), steps))
+        Dim problems As Integer = Kuro(Sheetimage(sheet), New Rectangle(0, 0, 655, 200))
+        Assert.Equal(0, Kuro(Sheetimage(sheet), steps))
         Osu(sheet, "Button3")
         Assert.NotEqual("", Fld(sheet, "totyu11"))
-        Assert.True(Kuro(Sheetimage(), steps) > 100)
+        Assert.True(Kuro(Sheetimage(sheet), steps) > 100)
         Osu(sheet, "Button4")
-        Assert.Equal(0, Kuro(Sheetimage(), steps))
-        Assert.Equal(problems, Kuro(Sheetimage(), New Rectangle(0, 0, 655, 200)))
+        Assert.Equal(0, Kuro(Sheetimage(sheet), steps))
+        Assert.Equal(problems, Kuro(Sheetimage(sheet), New Rectangle(0, 0, 655, 200)))
         Osu(sheet, "Button3")
         Yobu(sheet.Controls.Find("PictureBox1", True).Single(), "OnClick", EventArgs.Empty)
-        Assert.Equal(0, Kuro(Sheetimage(), steps))
+        Assert.Equal(0, Kuro(Sheetimage(sheet), steps))
     End Sub
 
     <Fact>
@@ -133,10 +129,7 @@ Public Class Form55Tests
     <InlineData("#7/速さ#", 56)>
     <InlineData("#mw/ab#", 44)>
     Public Sub Mojinagasa_GivesTheFractionBarTheWidthOfTheWiderPart(bunsu As String, haba As Integer)
-        Dim img As Bitmap = Fld(sheet, "img")
-        Graphics.FromImage(img).Clear(Color.White)
-        sheet.Gyou2(100, 100, bunsu, 20, Brushes.Black, "m")
-        Dim bar As Integer = Kuro(img, New Rectangle(90, 125, 200, 1))
+        Dim bar As Integer = Kuro(Egaku(bunsu), New Rectangle(290, 35, 200, 1))
         Assert.Equal(haba + 14, bar)
     End Sub
 

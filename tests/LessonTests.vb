@@ -15,7 +15,7 @@ Public Class LessonTests
         Dim f As Form = Application.OpenForms.OfType(Of 速さ.Setumei)().Single()
         Assert.Equal(title, f.Text)
         Assert.Contains(rule, f.Controls.Find("Label1", True).Single().Text)
-        Dim graph As Image = DirectCast(f.Controls.Find("PictureBox1", True).Single(), PictureBox).Image
+        Dim graph As Image = Sheetimage(f)
         If title.Contains("グラフ") Then
             ' The line of 分速80m passes 5 minutes at 400 m; the two lines of 速さとグラフ2 cross at 15 minutes and 900 m.
             Dim p As Point = If(botan = "Button5", New Point(60 + 250, 540 - 200), New Point(60 + 375, 540 - 375))

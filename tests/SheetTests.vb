@@ -1,10 +1,6 @@
 Public Class SheetTests
     Inherits Sousa
 
-    Private Shared Function Sheetimage(ByVal f As Form) As Image
-        Return DirectCast(f.Controls.Find("PictureBox1", True).Single(), PictureBox).Image
-    End Function
-
     Private Shared Function Mps(ByVal namae As String, ByVal atai As Double) As Double
         Return atai * If(namae = "時速", 1000 / 3600, If(namae = "分速", 1 / 60, 1))
     End Function

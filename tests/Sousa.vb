@@ -54,6 +54,11 @@ Public MustInherit Class Sousa
             Function(m) If(m.Groups(2).Success, CDbl(m.Groups(1).Value) / CDbl(m.Groups(2).Value), CDbl(m.Value))).ToArray()
     End Function
 
+    ''' <summary>The picture that a window shows in its PictureBox1.</summary>
+    Protected Shared Function Sheetimage(ByVal f As Form) As Image
+        Return DirectCast(f.Controls.Find("PictureBox1", True).Single(), PictureBox).Image
+    End Function
+
     ''' <summary>Counts the dark pixels of a region of a picture.</summary>
     Protected Shared Function Kuro(ByVal img As Image, ByVal r As Rectangle) As Integer
         Dim bmp As New Bitmap(img)
