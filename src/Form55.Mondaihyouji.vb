@@ -153,13 +153,11 @@ Partial Public Class Form55
                 ' The distance in km is t·aa/60, held as the fraction p/s1.
                 p = t * aa
                 s1 = 60
-                Dim gv, gu As Integer
-                gv = s1
                 ' After the loop, ar is the largest number up to s1 that divides both p and s1. It
                 ' is at least 1 because 1 always divides both.
-                For gu = 1 To gv
-                    If p Mod gu = 0 And s1 Mod gu = 0 Then
-                        ar = gu
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 ' Both divisions are exact because ar divides p and s1. For example, t=45 and
@@ -194,11 +192,9 @@ Partial Public Class Form55
                     tuu10 = aa
                     p = t * aa
                     s1 = 60
-                    Dim r3, r4 As Integer
-                    r3 = s1
-                    For r4 = 1 To r3
-                        If p Mod r4 = 0 And s1 Mod r4 = 0 Then
-                            ar = r4
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -212,11 +208,9 @@ Partial Public Class Form55
                     ' product is whole.
                     u1 = p * 10
                     v1 = s1
-                    Dim r7, r8 As Integer
-                    r7 = v1
-                    For r8 = 1 To r7
-                        If u1 Mod r8 = 0 And v1 Mod r8 = 0 Then
-                            ar = r8
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -241,11 +235,9 @@ Partial Public Class Form55
                     tuu10 = aa
                     p = t * aa
                     s1 = 60
-                    Dim r3, r4 As Integer
-                    r3 = s1
-                    For r4 = 1 To r3
-                        If p Mod r4 = 0 And s1 Mod r4 = 0 Then
-                            ar = r4
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -257,11 +249,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim r7, r8 As Integer
-                    r7 = v1
-                    For r8 = 1 To r7
-                        If u1 Mod r8 = 0 And v1 Mod r8 = 0 Then
-                            ar = r8
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -319,11 +309,9 @@ Partial Public Class Form55
                 ' minus the train length x.
                 p = u * gg
                 s1 = 60
-                Dim hk, hj As Integer
-                hk = s1
-                For hj = 1 To hk
-                    If p Mod hj = 0 And s1 Mod hj = 0 Then
-                        ar = hj
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -341,11 +329,9 @@ Partial Public Class Form55
                 ' the common denominator 1000·s1. Example: u=60, gg=12 and x=150 give 12 − 0.15.
                 ' That is 11850/1000, which reduces to 237/20.
                 s1 = 1000 * s1
-                Dim lo, sz As Integer
-                lo = s1
-                For sz = 1 To lo
-                    If p Mod sz = 0 And s1 Mod sz = 0 Then
-                        ar = sz
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -375,11 +361,9 @@ Partial Public Class Form55
                     tuu20 = gg
                     p = u * gg
                     s1 = 60
-                    Dim iio, nnj As Integer
-                    iio = s1
-                    For nnj = 1 To iio
-                        If p Mod nnj = 0 And s1 Mod nnj = 0 Then
-                            ar = nnj
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -394,11 +378,9 @@ Partial Public Class Form55
                     ' 99/10, so the tunnel is 9.9 km.
                     p = 1000 * p - x * s1
                     s1 = 1000 * s1
-                    Dim oio, ppj As Integer
-                    oio = s1
-                    For ppj = 1 To oio
-                        If p Mod ppj = 0 And s1 Mod ppj = 0 Then
-                            ar = ppj
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -410,11 +392,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim qw, wq As Integer
-                    qw = v1
-                    For wq = 1 To qw
-                        If u1 Mod wq = 0 And v1 Mod wq = 0 Then
-                            ar = wq
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -429,11 +409,9 @@ Partial Public Class Form55
                 '赤
                 p = 1000 * p + s1 * x
                 s1 = 1000 * s1
-                Dim uu, ww As Integer
-                uu = s1
-                For ww = 1 To uu
-                    If p Mod ww = 0 And s1 Mod ww = 0 Then
-                        ar = ww
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -459,11 +437,9 @@ Partial Public Class Form55
                     tuu20 = gg
                     p = u * gg
                     s1 = 60
-                    Dim hh, ggg As Integer
-                    hh = s1
-                    For ggg = 1 To hh
-                        If p Mod ggg = 0 And s1 Mod ggg = 0 Then
-                            ar = ggg
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -475,11 +451,9 @@ Partial Public Class Form55
                     End If
                     p = 1000 * p - x * s1
                     s1 = 1000 * s1
-                    Dim qq0, qqq As Integer
-                    qq0 = s1
-                    For qqq = 1 To qq0
-                        If p Mod qqq = 0 And s1 Mod qqq = 0 Then
-                            ar = qqq
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -491,11 +465,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim asd, sda As Integer
-                    asd = v1
-                    For sda = 1 To asd
-                        If u1 Mod sda = 0 And v1 Mod sda = 0 Then
-                            ar = sda
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -509,11 +481,9 @@ Partial Public Class Form55
                 ' is then divided by gg/60 hours.
                 p = 1000 * p + s1 * x
                 s1 = 1000 * s1
-                Dim ccc, vv As Integer
-                ccc = s1
-                For vv = 1 To ccc
-                    If p Mod vv = 0 And s1 Mod vv = 0 Then
-                        ar = vv
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -573,11 +543,9 @@ Partial Public Class Form55
                 ' train length enters the calculation.
                 p = v * gg
                 s1 = 60
-                Dim llk, lll As Integer
-                llk = s1
-                For lll = 1 To llk
-                    If p Mod lll = 0 And s1 Mod lll = 0 Then
-                        ar = lll
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -602,11 +570,9 @@ Partial Public Class Form55
                     tuu30 = gg
                     p = v * gg
                     s1 = 60
-                    Dim xxxez, dx0 As Integer
-                    xxxez = s1
-                    For dx0 = 1 To xxxez
-                        If p Mod dx0 = 0 And s1 Mod dx0 = 0 Then
-                            ar = dx0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -618,11 +584,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim sca, ws1 As Integer
-                    sca = v1
-                    For ws1 = 1 To sca
-                        If u1 Mod ws1 = 0 And v1 Mod ws1 = 0 Then
-                            ar = ws1
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -644,11 +608,9 @@ Partial Public Class Form55
                     tuu30 = gg
                     p = v * gg
                     s1 = 60
-                    Dim xxxez, dx0 As Integer
-                    xxxez = s1
-                    For dx0 = 1 To xxxez
-                        If p Mod dx0 = 0 And s1 Mod dx0 = 0 Then
-                            ar = dx0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -660,11 +622,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim sca, ws1 As Integer
-                    sca = v1
-                    For ws1 = 1 To sca
-                        If u1 Mod ws1 = 0 And v1 Mod ws1 = 0 Then
-                            ar = ws1
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -716,11 +676,9 @@ Partial Public Class Form55
                 monst4 = "  全長" & z.ToString & "@m@で毎時" & q.ToString & "@km@で走っている貨物列車が，トンネルに完全に入ったところから出始めたところまでに" & jj.ToString & "分かかった。トンネルの長さを求めなさい。"
                 p = q * jj
                 s1 = 60
-                Dim llj, lla As Integer
-                llj = s1
-                For lla = 1 To llj
-                    If p Mod lla = 0 And s1 Mod lla = 0 Then
-                        ar = lla
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -735,11 +693,9 @@ Partial Public Class Form55
                 ' jj=12 and z=100 give 12000 + 100 over 1000, which is 121/10 km.
                 p = 1000 * p + z * s1
                 s1 = 1000 * s1
-                Dim sdsd, sdsdw As Integer
-                sdsd = s1
-                For sdsdw = 1 To sdsd
-                    If p Mod sdsdw = 0 And s1 Mod sdsdw = 0 Then
-                        ar = sdsdw
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -765,11 +721,9 @@ Partial Public Class Form55
                     tuu40 = jj
                     p = q * jj
                     s1 = 60
-                    Dim a0q, dx0 As Integer
-                    a0q = s1
-                    For dx0 = 1 To a0q
-                        If p Mod dx0 = 0 And s1 Mod dx0 = 0 Then
-                            ar = dx0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -784,11 +738,9 @@ Partial Public Class Form55
                     ' Together with the line above, this adds z metres to the distance to give the
                     ' tunnel length.
                     s1 = 1000 * s1
-                    Dim qw0, wq0 As Integer
-                    qw0 = s1
-                    For wq0 = 1 To qw0
-                        If p Mod wq0 = 0 And s1 Mod wq0 = 0 Then
-                            ar = wq0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -801,11 +753,9 @@ Partial Public Class Form55
                     'part2l19左側
                     u1 = p * 10
                     v1 = s1
-                    Dim qq8, ww8 As Integer
-                    qq8 = v1
-                    For ww8 = 1 To qq8
-                        If u1 Mod ww8 = 0 And v1 Mod ww8 = 0 Then
-                            ar = ww8
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -820,11 +770,9 @@ Partial Public Class Form55
                 ' minutes.
                 p = 1000 * p - s1 * z
                 s1 = 1000 * s1
-                Dim ccw, sswq As Integer
-                ccw = s1
-                For sswq = 1 To ccw
-                    If p Mod sswq = 0 And s1 Mod sswq = 0 Then
-                        ar = sswq
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -848,11 +796,9 @@ Partial Public Class Form55
                     tuu40 = jj
                     p = q * jj
                     s1 = 60
-                    Dim q0, qp0 As Integer
-                    q0 = s1
-                    For qp0 = 1 To q0
-                        If p Mod qp0 = 0 And s1 Mod qp0 = 0 Then
-                            ar = qp0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -865,11 +811,9 @@ Partial Public Class Form55
                     'part2l26左側
                     p = 1000 * p + z * s1
                     s1 = 1000 * s1
-                    Dim qq3, ww3 As Integer
-                    qq3 = s1
-                    For ww3 = 1 To qq3
-                        If p Mod ww3 = 0 And s1 Mod ww3 = 0 Then
-                            ar = ww3
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -882,11 +826,9 @@ Partial Public Class Form55
                     'part2l19左側
                     u1 = p * 10
                     v1 = s1
-                    Dim qq2, ww2 As Integer
-                    qq2 = v1
-                    For ww2 = 1 To qq2
-                        If u1 Mod ww2 = 0 And v1 Mod ww2 = 0 Then
-                            ar = ww2
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -900,11 +842,9 @@ Partial Public Class Form55
                 ' by jj/60 hours.
                 p = 1000 * p - s1 * z
                 s1 = 1000 * s1
-                Dim ccw, sswq As Integer
-                ccw = s1
-                For sswq = 1 To ccw
-                    If p Mod sswq = 0 And s1 Mod sswq = 0 Then
-                        ar = sswq
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -995,11 +935,9 @@ Partial Public Class Form55
 
                 p = u * gg
                 s1 = 60
-                Dim lf, lg0 As Integer
-                lf = s1
-                For lg0 = 1 To lf
-                    If p Mod lg0 = 0 And s1 Mod lg0 = 0 Then
-                        ar = lg0
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1013,11 +951,9 @@ Partial Public Class Form55
                 p = v * gg
                 s1 = 60
 
-                Dim ssdf, sssd As Integer
-                ssdf = s1
-                For sssd = 1 To ssdf
-                    If p Mod sssd = 0 And s1 Mod sssd = 0 Then
-                        ar = sssd
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1032,11 +968,9 @@ Partial Public Class Form55
                 ' gg=6 give 6 + 3 = 9 km.
                 p = u * gg + v * gg
                 s1 = 60
-                Dim lf2, lg02 As Integer
-                lf2 = s1
-                For lg02 = 1 To lf2
-                    If p Mod lg02 = 0 And s1 Mod lg02 = 0 Then
-                        ar = lg02
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1071,11 +1005,9 @@ Partial Public Class Form55
                     nuu50 = oo
                     p = u * gg
                     s1 = 60
-                    Dim ll, lg0 As Integer
-                    ll = s1
-                    For lg0 = 1 To ll
-                        If p Mod lg0 = 0 And s1 Mod lg0 = 0 Then
-                            ar = lg0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1088,11 +1020,9 @@ Partial Public Class Form55
 
                     p = v * gg
                     s1 = 60
-                    Dim ll2, lg02 As Integer
-                    ll2 = s1
-                    For lg02 = 1 To ll2
-                        If p Mod lg02 = 0 And s1 Mod lg02 = 0 Then
-                            ar = lg02
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1105,11 +1035,9 @@ Partial Public Class Form55
 
                     p = u * gg + v * gg
                     s1 = 60
-                    Dim ll3, lg03 As Integer
-                    ll3 = s1
-                    For lg03 = 1 To ll3
-                        If p Mod lg03 = 0 And s1 Mod lg03 = 0 Then
-                            ar = lg03
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1122,11 +1050,9 @@ Partial Public Class Form55
 
                     u1 = p * 10
                     v1 = s1
-                    Dim qq7, ww7 As Integer
-                    qq7 = v1
-                    For ww7 = 1 To qq7
-                        If u1 Mod ww7 = 0 And v1 Mod ww7 = 0 Then
-                            ar = ww7
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1158,11 +1084,9 @@ Partial Public Class Form55
                     nuu50 = oo
                     p = u * gg
                     s1 = 60
-                    Dim ll, lg0 As Integer
-                    ll = s1
-                    For lg0 = 1 To ll
-                        If p Mod lg0 = 0 And s1 Mod lg0 = 0 Then
-                            ar = lg0
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1175,11 +1099,9 @@ Partial Public Class Form55
 
                     p = v * gg
                     s1 = 60
-                    Dim ll2, lg02 As Integer
-                    ll2 = s1
-                    For lg02 = 1 To ll2
-                        If p Mod lg02 = 0 And s1 Mod lg02 = 0 Then
-                            ar = lg02
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1192,11 +1114,9 @@ Partial Public Class Form55
 
                     p = u * gg + v * gg
                     s1 = 60
-                    Dim ll3, lg03 As Integer
-                    ll3 = s1
-                    For lg03 = 1 To ll3
-                        If p Mod lg03 = 0 And s1 Mod lg03 = 0 Then
-                            ar = lg03
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1209,11 +1129,9 @@ Partial Public Class Form55
 
                     u1 = p * 10
                     v1 = s1
-                    Dim qq7, ww7 As Integer
-                    qq7 = v1
-                    For ww7 = 1 To qq7
-                        If u1 Mod ww7 = 0 And v1 Mod ww7 = 0 Then
-                            ar = ww7
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1303,11 +1221,9 @@ Partial Public Class Form55
 
                 p = s * al
                 s1 = 60
-                Dim ll4, lg04 As Integer
-                ll4 = s1
-                For lg04 = 1 To ll4
-                    If p Mod lg04 = 0 And s1 Mod lg04 = 0 Then
-                        ar = lg04
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1320,11 +1236,9 @@ Partial Public Class Form55
 
                 p = t * al
                 s1 = 60
-                Dim ll5, lg05 As Integer
-                ll5 = s1
-                For lg05 = 1 To ll5
-                    If p Mod lg05 = 0 And s1 Mod lg05 = 0 Then
-                        ar = lg05
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1342,11 +1256,9 @@ Partial Public Class Form55
                 ' or negative.
                 p = 100 * (s + t) * al - 6 * (ac + ad)
                 s1 = 6000
-                Dim ll6, lg06 As Integer
-                ll6 = s1
-                For lg06 = 1 To ll6
-                    If p Mod lg06 = 0 And s1 Mod lg06 = 0 Then
-                        ar = lg06
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1381,11 +1293,9 @@ Partial Public Class Form55
 
                     p = s * al
                     s1 = 60
-                    Dim ll2, lg02 As Integer
-                    ll2 = s1
-                    For lg02 = 1 To ll2
-                        If p Mod lg02 = 0 And s1 Mod lg02 = 0 Then
-                            ar = lg02
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1398,11 +1308,9 @@ Partial Public Class Form55
 
                     p = t * al
                     s1 = 60
-                    Dim ll3, lg03 As Integer
-                    ll3 = s1
-                    For lg03 = 1 To ll3
-                        If p Mod lg03 = 0 And s1 Mod lg03 = 0 Then
-                            ar = lg03
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1415,11 +1323,9 @@ Partial Public Class Form55
 
                     p = 100 * (s + t) * al - 6 * (ac + ad)
                     s1 = 6000
-                    Dim ll5, lg05 As Integer
-                    ll5 = s1
-                    For lg05 = 1 To ll5
-                        If p Mod lg05 = 0 And s1 Mod lg05 = 0 Then
-                            ar = lg05
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1433,11 +1339,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim qq, ww As Integer
-                    qq = v1
-                    For ww = 1 To qq
-                        If u1 Mod ww = 0 And v1 Mod ww = 0 Then
-                            ar = ww
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1452,11 +1356,9 @@ Partial Public Class Form55
                 ' lengths.
                 p = s * al + t * al
                 s1 = 60
-                Dim ll4, lg04 As Integer
-                ll4 = s1
-                For lg04 = 1 To ll4
-                    If p Mod lg04 = 0 And s1 Mod lg04 = 0 Then
-                        ar = lg04
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1489,11 +1391,9 @@ Partial Public Class Form55
 
                     p = s * al
                     s1 = 60
-                    Dim ll2, lg02 As Integer
-                    ll2 = s1
-                    For lg02 = 1 To ll2
-                        If p Mod lg02 = 0 And s1 Mod lg02 = 0 Then
-                            ar = lg02
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1506,11 +1406,9 @@ Partial Public Class Form55
 
                     p = t * al
                     s1 = 60
-                    Dim ll3, lg03 As Integer
-                    ll3 = s1
-                    For lg03 = 1 To ll3
-                        If p Mod lg03 = 0 And s1 Mod lg03 = 0 Then
-                            ar = lg03
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1523,11 +1421,9 @@ Partial Public Class Form55
 
                     p = 100 * (s + t) * al - 6 * (ac + ad)
                     s1 = 6000
-                    Dim ll5, lg05 As Integer
-                    ll5 = s1
-                    For lg05 = 1 To ll5
-                        If p Mod lg05 = 0 And s1 Mod lg05 = 0 Then
-                            ar = lg05
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1539,11 +1435,9 @@ Partial Public Class Form55
                     End If
                     u1 = p * 10
                     v1 = s1
-                    Dim qq, ww As Integer
-                    qq = v1
-                    For ww = 1 To qq
-                        If u1 Mod ww = 0 And v1 Mod ww = 0 Then
-                            ar = ww
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1633,11 +1527,9 @@ Partial Public Class Form55
                 p = u * am
                 s1 = 60
 
-                Dim ll7, lg07 As Integer
-                ll7 = s1
-                For lg07 = 1 To ll7
-                    If p Mod lg07 = 0 And s1 Mod lg07 = 0 Then
-                        ar = lg07
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1651,11 +1543,9 @@ Partial Public Class Form55
                 p = v * am
                 s1 = 60
 
-                Dim ll8, lg08 As Integer
-                ll8 = s1
-                For lg08 = 1 To ll8
-                    If p Mod lg08 = 0 And s1 Mod lg08 = 0 Then
-                        ar = lg08
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1671,11 +1561,9 @@ Partial Public Class Form55
                 p = 100 * (u + v) * am + 6 * (af)
                 s1 = 6000
 
-                Dim ll10, lg010 As Integer
-                ll10 = s1
-                For lg010 = 1 To ll10
-                    If p Mod lg010 = 0 And s1 Mod lg010 = 0 Then
-                        ar = lg010
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1711,11 +1599,9 @@ Partial Public Class Form55
 
                     p = u * am
                     s1 = 60
-                    Dim ll8, lg08 As Integer
-                    ll8 = s1
-                    For lg08 = 1 To ll8
-                        If p Mod lg08 = 0 And s1 Mod lg08 = 0 Then
-                            ar = lg08
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1728,11 +1614,9 @@ Partial Public Class Form55
 
                     p = v * am
                     s1 = 60
-                    Dim ll9, lg09 As Integer
-                    ll9 = s1
-                    For lg09 = 1 To ll9
-                        If p Mod lg09 = 0 And s1 Mod lg09 = 0 Then
-                            ar = lg09
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1745,11 +1629,9 @@ Partial Public Class Form55
 
                     p = 100 * (u + v) * am + 6 * (af)
                     s1 = 6000
-                    Dim ll10, lg010 As Integer
-                    ll10 = s1
-                    For lg010 = 1 To ll10
-                        If p Mod lg010 = 0 And s1 Mod lg010 = 0 Then
-                            ar = lg010
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1762,11 +1644,9 @@ Partial Public Class Form55
 
                     u1 = p * 10
                     v1 = s1
-                    Dim qq9, ww9 As Integer
-                    qq9 = v1
-                    For ww9 = 1 To qq9
-                        If u1 Mod ww9 = 0 And v1 Mod ww9 = 0 Then
-                            ar = ww9
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1782,11 +1662,9 @@ Partial Public Class Form55
                 p = 1000 * p - af * s1
                 s1 = 1000 * s1
 
-                Dim llc, lgc As Integer
-                llc = s1
-                For lgc = 1 To llc
-                    If p Mod lgc = 0 And s1 Mod lgc = 0 Then
-                        ar = lgc
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
@@ -1822,11 +1700,9 @@ Partial Public Class Form55
 
                     p = u * am
                     s1 = 60
-                    Dim ll8, lg08 As Integer
-                    ll8 = s1
-                    For lg08 = 1 To ll8
-                        If p Mod lg08 = 0 And s1 Mod lg08 = 0 Then
-                            ar = lg08
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1839,11 +1715,9 @@ Partial Public Class Form55
 
                     p = v * am
                     s1 = 60
-                    Dim ll9, lg09 As Integer
-                    ll9 = s1
-                    For lg09 = 1 To ll9
-                        If p Mod lg09 = 0 And s1 Mod lg09 = 0 Then
-                            ar = lg09
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1856,11 +1730,9 @@ Partial Public Class Form55
 
                     p = 100 * (u + v) * am + 6 * (af)
                     s1 = 6000
-                    Dim ll10, lg010 As Integer
-                    ll10 = s1
-                    For lg010 = 1 To ll10
-                        If p Mod lg010 = 0 And s1 Mod lg010 = 0 Then
-                            ar = lg010
+                    For yakusuu = 1 To s1
+                        If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     p = p / ar
@@ -1873,11 +1745,9 @@ Partial Public Class Form55
 
                     u1 = p * 10
                     v1 = s1
-                    Dim qq9, ww9 As Integer
-                    qq9 = v1
-                    For ww9 = 1 To qq9
-                        If u1 Mod ww9 = 0 And v1 Mod ww9 = 0 Then
-                            ar = ww9
+                    For yakusuu = 1 To v1
+                        If u1 Mod yakusuu = 0 And v1 Mod yakusuu = 0 Then
+                            ar = yakusuu
                         End If
                     Next
                     u1 = u1 / ar
@@ -1893,11 +1763,9 @@ Partial Public Class Form55
                 p = 1000 * p - af * s1
                 s1 = 1000 * s1
 
-                Dim llc, lgc As Integer
-                llc = s1
-                For lgc = 1 To llc
-                    If p Mod lgc = 0 And s1 Mod lgc = 0 Then
-                        ar = lgc
+                For yakusuu = 1 To s1
+                    If p Mod yakusuu = 0 And s1 Mod yakusuu = 0 Then
+                        ar = yakusuu
                     End If
                 Next
                 p = p / ar
