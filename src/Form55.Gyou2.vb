@@ -1,5 +1,4 @@
 Partial Public Class Form55
-    Inherits Form
 
     Public Sub Gyou2(xx As Integer, yy As Integer, st As String, su As Integer, nuri As SolidBrush, mojist As String)
         Dim lasx As Integer, lasx2 As Integer, lasx3 As Integer, ki As Integer, hako As Integer, gyoukan As Integer, dotwait As Integer, syakiasi As Integer, totelasx As Integer, syakiasi2 As Integer, kuusyakugt As Integer, i As Integer, famechang As Integer

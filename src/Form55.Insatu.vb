@@ -1,5 +1,4 @@
 Partial Public Class Form55
-    Inherits System.Windows.Forms.Form
 
     Public Shared Function LenB(ByVal stTarget As String) As Integer
         ' The code pages provider is registered before the lookup so that GetEncoding("Shift_JIS")

@@ -1,5 +1,4 @@
 Partial Public Class Form55
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Builds the whole worksheet on g in one pass. For each of the seven problems it draws the

@@ -1,5 +1,4 @@
 Partial Public Class Form55
-    Inherits System.Windows.Forms.Form
 
 
     ''' <summary>
