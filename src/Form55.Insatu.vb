@@ -67,13 +67,13 @@ Partial Public Class Form55
         ' A white 30x60 tile holding "{" is drawn at 30 wide and bai tall. With xx=100 and yy=50,
         ' the tile's corner lands at (90,37).
         Dim img As New Bitmap(30, 60)
-        Dim g = System.Drawing.Graphics.FromImage(img)
-        g.FillRectangle(System.Drawing.Brushes.White, 0, 0, 30, 60)
+        Dim gr = System.Drawing.Graphics.FromImage(img)
+        gr.FillRectangle(System.Drawing.Brushes.White, 0, 0, 30, 60)
 
-        g.DrawString("{", fntc, System.Drawing.Brushes.Black, 0, 0)
+        gr.DrawString("{", fntc, System.Drawing.Brushes.Black, 0, 0)
 
         g3.DrawImage(img, xx - 10, yy - 13, 30, bai)
-        g.Dispose() : img.Dispose()
+        gr.Dispose() : img.Dispose()
 
     End Sub
     Public Sub Gkakko(ByVal xx As Integer, ByVal yy As Integer, ByVal bai As Integer)
