@@ -246,7 +246,6 @@ Partial Public Class Form55
                     ' Ŵ and drawn as "/".
                     Firstpart = SLeft(kuusyaku, kuusyaku.IndexOf("/"))
                     Secondpart = SRight(kuusyaku, kuusyaku.Length - kuusyaku.IndexOf("/") - 1)
-                    lasx2 = 0 : lasx3 = 0
                     lasx2 = mojinagasa(Firstpart)
                     lasx3 = mojinagasa(Secondpart)
                     st = st.Remove(0, 1) + "  "
@@ -522,7 +521,7 @@ Partial Public Class Form55
 
                             ' The pen moves past the wider part plus 17 px. ki counts that part's
                             ' characters plus one.
-                            lasx = lasx + lasx3 + 7 + 5 + 5 : ki = ki + Secondpart.ToString.Length + 1
+                            lasx = lasx + lasx3 + 7 + 5 + 5 : ki = ki + Secondpart.Length + 1
                         Else
                             dotwait = (lasx2 - lasx3) / 2
                             hako = xx + lasx + 8
@@ -685,7 +684,7 @@ Partial Public Class Form55
                             End If
                             g.DrawLine(pen1, xx + lasx + 5, 25 + yy - 12, xx + lasx + lasx2 + 13 + 5, 25 + yy - 12)
 
-                            lasx = lasx + lasx2 + 7 + 5 + 5 : ki = ki + Firstpart.ToString.Length + 1
+                            lasx = lasx + lasx2 + 7 + 5 + 5 : ki = ki + Firstpart.Length + 1
                         End If
                     End If
                 Else

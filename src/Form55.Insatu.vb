@@ -56,10 +56,8 @@ Partial Public Class Form55
     End Sub
 
     Private Sub Pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim rectangle As System.Drawing.Rectangle = e.MarginBounds
-
         ' The image is stretched to fill the margin rectangle, so its aspect ratio is not kept.
-        e.Graphics.DrawImage(PictureBox1.Image, rectangle)
+        e.Graphics.DrawImage(PictureBox1.Image, e.MarginBounds)
         e.HasMorePages = False
     End Sub
     Public Sub Kakko(ByVal xx As Integer, ByVal yy As Integer, ByVal bai As Integer)
